@@ -5,9 +5,9 @@ Public Class UpdateDownloader
     Public Sub StartDownload(url As String)
         Dim json As String = client.DownloadString(ConfigurationManager.AppSettings("ApiAddress") & "/resolve.json?url=" & Uri.EscapeDataString(url) & "&client_id=" & clientId)
         Dim track As Dictionary(Of String, Object) = New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(json)
-        MainForm.StatusLabel.Text = "Status:"
+        MainForm.StatusLabel.Text = "0%"
         MainForm.StatusLabel.Visible = True
-        MainForm.DetailLabel.Text = "Downloading"
+        MainForm.DetailLabel.Text = "Saving"
         MainForm.DetailLabel.Visible = True
         MainForm.ResultLabel.Text = track("title")
         client.DownloadFileAsync(New Uri(track("stream_url") & "?client_id=" & clientId), Path.Combine(MainForm.FolderLabel.Text, track("title") & ".mp3"))
@@ -15,6 +15,7 @@ Public Class UpdateDownloader
 
     Private Sub client_DownloadProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs) Handles client.DownloadProgressChanged
         MainForm.ProgressBar.Value = e.ProgressPercentage
+        MainForm.StatusLabel.Text = e.ProgressPercentage & "%"
     End Sub
 
     Private Sub client_DownloadFileCompleted(sender As Object, e As AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
@@ -22,7 +23,7 @@ Public Class UpdateDownloader
         MainForm.BrowseButton.Enabled = True
         MainForm.PathTextBox.Enabled = True
         If e.Error Is Nothing Then
-            MainForm.DetailLabel.Text = "Completed"
+            MainForm.DetailLabel.Text = "Done"
         Else
             MainForm.DetailLabel.Text = "Failed"
             MessageBox.Show(e.Error.Message, "Download Failed")
