@@ -26,6 +26,11 @@ Public Class MainForm
 
             If PathTextBox.Text.ToLower.Contains("soundcloud.com") Then
                 src.StartDownload(PathTextBox.Text)
+            Else
+                MessageBox.Show("Please enter a SoundCloud link.", "Invalid Link")
+                StartButton.Enabled = True
+                BrowseButton.Enabled = True
+                PathTextBox.Enabled = True
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Download Failed")

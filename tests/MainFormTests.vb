@@ -67,14 +67,16 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub StartReportsAnEmptyBoxAndAFailedDownloadAndGivesTheControlsBack()
+    Public Sub StartReportsAnEmptyBoxALinkOfAnotherSiteAndAFailedDownloadAndGivesTheControlsBack()
         StartStandIn(New Dictionary(Of String, Byte()) From {{"track", New Byte(99) {}}})
         Dim form As MainForm = ShowMainForm()
-        form.PathTextBox.Text = ""
-        AnswerNextDialog(True)
-        form.StartButton.PerformClick()
-        Assert.Equal("Invalid Link", dialogTitle)
-        Assert.True(form.StartButton.Enabled AndAlso form.BrowseButton.Enabled AndAlso form.PathTextBox.Enabled)
+        For Each link In {"", "https://example.com/artist/track"}
+            form.PathTextBox.Text = link
+            AnswerNextDialog(True)
+            form.StartButton.PerformClick()
+            Assert.Equal("Invalid Link", dialogTitle)
+            Assert.True(form.StartButton.Enabled AndAlso form.BrowseButton.Enabled AndAlso form.PathTextBox.Enabled)
+        Next
 
         form.FolderLabel.Text = Path.Combine(folder, "missing")
         form.PathTextBox.Text = "https://soundcloud.com/artist/track"
@@ -95,6 +97,7 @@ Public Class MainFormTests
     ' Answers the next modal window (a folder dialog or a message box) as a user would, keeping its title
     Private Sub AnswerNextDialog(accept As Boolean)
         dialogTitle = Nothing
+        If dialogTimer IsNot Nothing Then dialogTimer.Dispose()
         dialogTimer = New Timer With {.Interval = 50, .Enabled = True}
         AddHandler dialogTimer.Tick, Sub()
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
