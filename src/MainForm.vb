@@ -1,5 +1,5 @@
 Public Class MainForm
-    Dim src As New UpdateDownloader
+    Dim downloader As New UpdateDownloader
     Dim errornum As Short = 0
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FolderLabel.Text = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
@@ -25,7 +25,7 @@ Public Class MainForm
             End If
 
             If PathTextBox.Text.ToLower.Contains("soundcloud.com") Then
-                src.StartDownload(PathTextBox.Text)
+                downloader.StartDownload(PathTextBox.Text)
             Else
                 MessageBox.Show("Please enter a SoundCloud link.", "Invalid Link")
                 StartButton.Enabled = True
