@@ -23,7 +23,7 @@ Partial Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.PathTextBox = New System.Windows.Forms.TextBox()
+        Me.UrlTextBox = New System.Windows.Forms.TextBox()
         Me.ProgressBar = New System.Windows.Forms.ProgressBar()
         Me.StatusLabel = New System.Windows.Forms.Label()
         Me.DetailLabel = New System.Windows.Forms.Label()
@@ -42,14 +42,14 @@ Partial Class MainForm
         CType(Me.LogoBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'PathTextBox
+        'UrlTextBox
         '
-        Me.PathTextBox.Location = New System.Drawing.Point(58, 124)
-        Me.PathTextBox.Margin = New System.Windows.Forms.Padding(4)
-        Me.PathTextBox.Name = "PathTextBox"
-        Me.PathTextBox.Size = New System.Drawing.Size(448, 25)
-        Me.PathTextBox.TabIndex = 5
-        Me.PathTextBox.Text = ""
+        Me.UrlTextBox.Location = New System.Drawing.Point(58, 124)
+        Me.UrlTextBox.Margin = New System.Windows.Forms.Padding(4)
+        Me.UrlTextBox.Name = "UrlTextBox"
+        Me.UrlTextBox.Size = New System.Drawing.Size(448, 25)
+        Me.UrlTextBox.TabIndex = 5
+        Me.UrlTextBox.Text = ""
         '
         'ProgressBar
         '
@@ -202,7 +202,7 @@ Partial Class MainForm
         Me.Controls.Add(Me.StatusLabel)
         Me.Controls.Add(Me.ProgressBar)
         Me.Controls.Add(Me.StartButton)
-        Me.Controls.Add(Me.PathTextBox)
+        Me.Controls.Add(Me.UrlTextBox)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -218,7 +218,7 @@ Partial Class MainForm
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents PathTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents UrlTextBox As System.Windows.Forms.TextBox
     Friend WithEvents StartButton As System.Windows.Forms.Button
     Friend WithEvents ProgressBar As System.Windows.Forms.ProgressBar
     Friend WithEvents StatusLabel As System.Windows.Forms.Label

@@ -9,36 +9,36 @@ Public Class MainForm
         Try
 
             StartButton.Text = ""
-            PathTextBox.Enabled = False
+            UrlTextBox.Enabled = False
             StartButton.Enabled = False
             BrowseButton.Enabled = False
             errornum = errornum + 1
             MessageLabel.Visible = False
             ProgressBar.Value = 0
             ProgressBar.Update()
-            If PathTextBox.Text = "" Then
+            If UrlTextBox.Text = "" Then
                 MessageBox.Show("Please enter a link.", "Invalid Link")
                 StartButton.Enabled = True
                 BrowseButton.Enabled = True
-                PathTextBox.Enabled = True
+                UrlTextBox.Enabled = True
                 Exit Sub
             End If
 
-            If PathTextBox.Text.ToLower.Contains("soundcloud.com") Then
-                downloader.StartDownload(PathTextBox.Text)
+            If UrlTextBox.Text.ToLower.Contains("soundcloud.com") Then
+                downloader.StartDownload(UrlTextBox.Text)
             Else
                 MessageBox.Show("Please enter a SoundCloud link.", "Invalid Link")
                 StartButton.Enabled = True
                 BrowseButton.Enabled = True
-                PathTextBox.Enabled = True
+                UrlTextBox.Enabled = True
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Download Failed")
             StartButton.Text = ""
             StartButton.Enabled = True
             BrowseButton.Enabled = True
-            PathTextBox.Enabled = True
-            PathTextBox.Text = ""
+            UrlTextBox.Enabled = True
+            UrlTextBox.Text = ""
             MessageLabel.Visible = True
         End Try
 
@@ -47,9 +47,9 @@ Public Class MainForm
         Process.Start("")
     End Sub
 
-    Private Sub PathTextBox_Click(sender As Object, e As EventArgs) Handles PathTextBox.Click
-        If PathTextBox.Text = "Enter SoundCloud Url" Then
-            PathTextBox.Text = ""
+    Private Sub UrlTextBox_Click(sender As Object, e As EventArgs) Handles UrlTextBox.Click
+        If UrlTextBox.Text = "Enter SoundCloud Url" Then
+            UrlTextBox.Text = ""
         End If
     End Sub
 

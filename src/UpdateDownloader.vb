@@ -21,13 +21,13 @@ Public Class UpdateDownloader
     Private Sub client_DownloadFileCompleted(sender As Object, e As AsyncCompletedEventArgs) Handles client.DownloadFileCompleted
         MainForm.StartButton.Enabled = True
         MainForm.BrowseButton.Enabled = True
-        MainForm.PathTextBox.Enabled = True
+        MainForm.UrlTextBox.Enabled = True
         If e.Error Is Nothing Then
             MainForm.DetailLabel.Text = "Done"
         Else
             MainForm.DetailLabel.Text = "Failed"
             MessageBox.Show(e.Error.Message, "Download Failed")
-            MainForm.PathTextBox.Text = ""
+            MainForm.UrlTextBox.Text = ""
             MainForm.MessageLabel.Visible = True
         End If
     End Sub

@@ -49,7 +49,7 @@ Public Class MainFormTests
         Dim form As MainForm = ShowMainForm()
         form.FolderLabel.Text = folder
         For Each track In served
-            form.PathTextBox.Text = "https://soundcloud.com/artist/" & track.Key
+            form.UrlTextBox.Text = "https://soundcloud.com/artist/" & track.Key
             AnswerNextDialog(True)
             form.StartButton.PerformClick()
             WaitUntilStartIsEnabled(form)
@@ -71,20 +71,20 @@ Public Class MainFormTests
         StartStandIn(New Dictionary(Of String, Byte()) From {{"track", New Byte(99) {}}})
         Dim form As MainForm = ShowMainForm()
         For Each link In {"", "https://example.com/artist/track"}
-            form.PathTextBox.Text = link
+            form.UrlTextBox.Text = link
             AnswerNextDialog(True)
             form.StartButton.PerformClick()
             Assert.Equal("Invalid Link", dialogTitle)
-            Assert.True(form.StartButton.Enabled AndAlso form.BrowseButton.Enabled AndAlso form.PathTextBox.Enabled)
+            Assert.True(form.StartButton.Enabled AndAlso form.BrowseButton.Enabled AndAlso form.UrlTextBox.Enabled)
         Next
 
         form.FolderLabel.Text = Path.Combine(folder, "missing")
-        form.PathTextBox.Text = "https://soundcloud.com/artist/track"
+        form.UrlTextBox.Text = "https://soundcloud.com/artist/track"
         AnswerNextDialog(True)
         form.StartButton.PerformClick()
         WaitUntilStartIsEnabled(form)
         Assert.Equal("Download Failed", dialogTitle)
-        Assert.True(form.MessageLabel.Visible AndAlso form.BrowseButton.Enabled AndAlso form.PathTextBox.Enabled)
+        Assert.True(form.MessageLabel.Visible AndAlso form.BrowseButton.Enabled AndAlso form.UrlTextBox.Enabled)
     End Sub
 
     ' The form the program hands on, shown with the message loop's synchronization context that Application.Run would install
