@@ -1,6 +1,6 @@
 Public Class MainForm
     Dim downloader As New UpdateDownloader
-    Dim errornum As Short = 0
+    Dim startCount As Short = 0
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         FolderLabel.Text = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
     End Sub
@@ -12,7 +12,7 @@ Public Class MainForm
             UrlTextBox.Enabled = False
             StartButton.Enabled = False
             BrowseButton.Enabled = False
-            errornum = errornum + 1
+            startCount = startCount + 1
             MessageLabel.Visible = False
             ProgressBar.Value = 0
             ProgressBar.Update()
